@@ -33,6 +33,8 @@ Module MyModule
             ' cmd's & runs the joined arguments after the mode command finishes.
             execstr = execstr & " & "
             For index = 0 To CmdArgs.GetUpperBound(0)
+                ' Quotes keep an argument with spaces, such as a path, whole for cmd.
+                If CmdArgs(index).Contains(" ") Then CmdArgs(index) = """" & CmdArgs(index) & """"
                 execstr = execstr & " " & CmdArgs(index)
             Next
         End If
